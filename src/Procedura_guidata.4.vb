@@ -581,10 +581,6 @@ Partial Public Class Procedura_guidata
                 nuovaTab()
             End If
 
-            If mCom.Serial_isOpen = True Then
-                mCom.Serial_Close()
-            End If
-
             Dim q() As Integer = {}
             pBarReading.Value = 0
             ReDim q(0)
@@ -780,8 +776,6 @@ Partial Public Class Procedura_guidata
     Private ra_newAddr As Boolean = True
 
     Private offline As Boolean = False
-
-    Private TabPage10 As New DratefenTabPage
 
 #End Region
 

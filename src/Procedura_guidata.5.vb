@@ -232,6 +232,7 @@ Partial Public Class Procedura_guidata
 
         Private Sub btnSendMultipleStrum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendMultipleStrum.Click
             stato = 17
+            Stato17()
             nuovaTab()
             btnIndietro.Enabled = True
             btnAvanti.Enabled = False

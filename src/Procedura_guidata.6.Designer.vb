@@ -2,15 +2,15 @@ Partial Class Procedura_guidata
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label88 As System.Windows.Forms.Label
-    Friend WithEvents gbFiltraggioIng4 As Controlli.DratefenGroupBox
+    Friend WithEvents gbFiltraggioIng4 As DratefenGroupBox
     Friend WithEvents trbarLivelloFiltro4 As System.Windows.Forms.TrackBar
     Friend WithEvents TextboxLivello4 As System.Windows.Forms.TextBox
     Friend WithEvents Label91 As System.Windows.Forms.Label
-    Friend WithEvents gbFiltraggioIng3 As Controlli.DratefenGroupBox
+    Friend WithEvents gbFiltraggioIng3 As DratefenGroupBox
     Friend WithEvents trbarLivelloFiltro3 As System.Windows.Forms.TrackBar
     Friend WithEvents TextboxLivello3 As System.Windows.Forms.TextBox
     Friend WithEvents Label90 As System.Windows.Forms.Label
-    Friend WithEvents gbFiltraggioIng2 As Controlli.DratefenGroupBox
+    Friend WithEvents gbFiltraggioIng2 As DratefenGroupBox
     Friend WithEvents trbarLivelloFiltro2 As System.Windows.Forms.TrackBar
     Friend WithEvents TextboxLivello2 As System.Windows.Forms.TextBox
     Friend WithEvents Label86 As System.Windows.Forms.Label
@@ -20,21 +20,21 @@ Partial Class Procedura_guidata
     Friend WithEvents picLedErroreOverflow1 As System.Windows.Forms.PictureBox
     Friend WithEvents Label92 As System.Windows.Forms.Label
     Friend WithEvents picLedErroreConfig As System.Windows.Forms.PictureBox
-    Friend WithEvents gbTestConf4 As Controlli.DratefenGroupBox
+    Friend WithEvents gbTestConf4 As DratefenGroupBox
     Friend WithEvents tbMisuraADC4 As System.Windows.Forms.TextBox
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents tbMisuraScalata4 As System.Windows.Forms.TextBox
     Friend WithEvents Label47 As System.Windows.Forms.Label
     Friend WithEvents tbTipoIng4 As System.Windows.Forms.TextBox
     Friend WithEvents Label61 As System.Windows.Forms.Label
-    Friend WithEvents gbTestConf3 As Controlli.DratefenGroupBox
+    Friend WithEvents gbTestConf3 As DratefenGroupBox
     Friend WithEvents tbMisuraADC3 As System.Windows.Forms.TextBox
     Friend WithEvents Label62 As System.Windows.Forms.Label
     Friend WithEvents tbMisuraScalata3 As System.Windows.Forms.TextBox
     Friend WithEvents Label75 As System.Windows.Forms.Label
     Friend WithEvents tbTipoIng3 As System.Windows.Forms.TextBox
     Friend WithEvents Label80 As System.Windows.Forms.Label
-    Friend WithEvents gbTestConf2 As Controlli.DratefenGroupBox
+    Friend WithEvents gbTestConf2 As DratefenGroupBox
     Friend WithEvents tbMisuraADC2 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents tbMisuraScalata2 As System.Windows.Forms.TextBox
