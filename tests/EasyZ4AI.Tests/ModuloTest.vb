@@ -4,6 +4,15 @@ Imports R = EasyZ4AI.My.Resources.Resources
 Public Class ModuloTest
     Inherits Prova
 
+    ''' <summary>Connects to the module at indirizzo and reads its configuration: step 9.</summary>
+    Private Function LettaDalModulo(ByVal indirizzo As Integer) As Procedura_guidata
+        Dim f As Procedura_guidata = Apri()
+        Collega(f, indirizzo)
+        f.btnModCfg.PerformClick()
+        f.btnLoadStrum.PerformClick()
+        Return f
+    End Function
+
     <Fact>
     Public Sub LaRicercaAutomaticaTrovaIlModuloAlSuoIndirizzo()
         Dim m As Device.Modulo = Modulo(3)
@@ -86,10 +95,7 @@ Public Class ModuloTest
         For Each gruppo As Integer() In registri
             Array.Copy(gruppo, 1, m.Registers, gruppo(0), gruppo.Length - 1)
         Next
-        Dim f As Procedura_guidata = Apri()
-        Collega(f, 5)
-        f.btnModCfg.PerformClick()
-        f.btnLoadStrum.PerformClick()
+        Dim f As Procedura_guidata = LettaDalModulo(5)
         Assert.Equal(R.ReadOk, Messaggi.Last())
         Assert.Equal(9, Stato(f))
         Assert.Equal(7D, f.NumericUpDownModbusNewAddr.Value)
@@ -133,10 +139,7 @@ Public Class ModuloTest
     <Fact>
     Public Sub LaConfigurazioneLettaSiRimandaDalPassoNove()
         Dim m As Device.Modulo = Modulo(5)
-        Dim f As Procedura_guidata = Apri()
-        Collega(f, 5)
-        f.btnModCfg.PerformClick()
-        f.btnLoadStrum.PerformClick()
+        Dim f As Procedura_guidata = LettaDalModulo(5)
         m.Registers(3) = 0
         m.Registers(1) = 0
         f.btnSendStrum.PerformClick()
@@ -171,10 +174,7 @@ Public Class ModuloTest
     <Fact>
     Public Sub LInvioAPiuModuliDaAlModuloLIndirizzoScelto()
         Dim m As Device.Modulo = Modulo(5)
-        Dim f As Procedura_guidata = Apri()
-        Collega(f, 5)
-        f.btnModCfg.PerformClick()
-        f.btnLoadStrum.PerformClick()
+        Dim f As Procedura_guidata = LettaDalModulo(5)
         f.btnSendMultipleStrum.PerformClick()
         Assert.Equal(17, Stato(f))
         Assert.NotNull(f.picSwitchAnalogSuccessivi1.BackgroundImage)
