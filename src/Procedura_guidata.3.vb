@@ -392,7 +392,7 @@ Partial Public Class Procedura_guidata
                 Dim filename As String = sfd.FileName
 
                 ' Unlike loadCfgDefFromFile, this path does not call ImpostaLimitiInizioFineScala
-                ' before the scale values are set.
+                ' before the scale values are set. Ends go before starts, as in loadCfgDefFromFile.
                 decodeCmb(cmbMBon, clsINI.INI_LEGGI(filename, sezMain, keyModConfiguration, ""))
                 ' A missing key reads as "", which cannot convert to Decimal and throws. A value
                 ' outside a NumericUpDown's or TrackBar's range also throws.
@@ -406,15 +406,15 @@ Partial Public Class Procedura_guidata
                 decodeCmb(ComboBoxIN3Type, clsINI.INI_LEGGI(filename, sezMain, KeyInputType3, ""))
                 decodeCmb(ComboBoxIN4Type, clsINI.INI_LEGGI(filename, sezMain, KeyInputType4, ""))
 
-                nudInizioScala1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale1, "")
-                nudInizioScala2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale2, "")
-                nudInizioScala3.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale3, "")
-                nudInizioScala4.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale4, "")
-
                 nudFineScala1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale1, "")
                 nudFineScala2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale2, "")
                 nudFineScala3.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale3, "")
                 nudFineScala4.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale4, "")
+
+                nudInizioScala1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale1, "")
+                nudInizioScala2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale2, "")
+                nudInizioScala3.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale3, "")
+                nudInizioScala4.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale4, "")
 
                 nudInizioScalaIngresso1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIST1, "")
                 nudInizioScalaIngresso2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIST2, "")
@@ -458,17 +458,18 @@ Partial Public Class Procedura_guidata
             decodeCmb(ComboBoxIN4Type, clsINI.INI_LEGGI(filename, sezMain, KeyInputType4, ""))
 
             ' Input types are set before this call and scale values after it, so the limits are in
-            ' place when the scales are assigned.
+            ' place when the scales are assigned. Ends go before starts, since stato4 pulls a start
+            ' down to the end shown.
             ImpostaLimitiInizioFineScala()
-            nudInizioScala1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale1, "")
-            nudInizioScala2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale2, "")
-            nudInizioScala3.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale3, "")
-            nudInizioScala4.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale4, "")
-
             nudFineScala1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale1, "")
             nudFineScala2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale2, "")
             nudFineScala3.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale3, "")
             nudFineScala4.Value = clsINI.INI_LEGGI(filename, sezMain, KeyFScale4, "")
+
+            nudInizioScala1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale1, "")
+            nudInizioScala2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale2, "")
+            nudInizioScala3.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale3, "")
+            nudInizioScala4.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIScale4, "")
 
             nudInizioScalaIngresso1.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIST1, "")
             nudInizioScalaIngresso2.Value = clsINI.INI_LEGGI(filename, sezMain, KeyIST2, "")

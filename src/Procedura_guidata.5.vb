@@ -215,10 +215,10 @@ Partial Public Class Procedura_guidata
             Dim esito As Boolean = sendModbus(pBarMult, True)
             pBarMult.Value = 0
             pBarMult.Visible = False
-            ' On failure the wizard returns to state 2 with the default baud index rather than the
-            ' last one, and port polling restarts.
-            If Not esito Then 'in caso di errore torno allo stato 2
-                stato = 2
+            ' On failure the wizard goes to the manual connection step 11 with the default baud
+            ' index rather than the last one, and port polling restarts.
+            If Not esito Then 'in caso di errore torno allo stato 11
+                stato = 11
                 txtStato.Text = My.Resources.StNonConnesso 'nuovo stato di non connesso
                 nuovaTab()
                 btnIndietro.Enabled = True

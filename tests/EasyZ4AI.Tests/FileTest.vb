@@ -26,6 +26,8 @@ Public Class FileTest
         Dim f As Procedura_guidata = Apri()
         f.btnAvanti.PerformClick()
         f.btnOffline.PerformClick()
+        f.ComboBoxIN1Type.SelectedIndex = 0
+        f.nudFineScala1.Value = -5000
         f.btnNuovaCfg.PerformClick()
         Assert.Equal(3, Stato(f))
         Assert.Empty(Messaggi)
@@ -45,6 +47,8 @@ Public Class FileTest
         f.ComboBoxIN3Type.SelectedIndex = 2
         f.trbarLivelloFiltro2.Value = 5
         f.nudInizioScalaIngresso1.Value = -7
+        f.nudFineScala1.Value = 9000
+        f.nudInizioScala1.Value = 2000
         Percorso = file
         f.btnSaveCfgFile.PerformClick()
         Assert.Equal("Input not used,2", clsINI.INI_LEGGI(file, "CONFIGURATION", "INPUT3 TYPE", ""))
@@ -52,8 +56,11 @@ Public Class FileTest
         g.btnAvanti.PerformClick()
         g.btnOffline.PerformClick()
         g.btnModCfg.PerformClick()
+        g.ComboBoxIN1Type.SelectedIndex = 0
+        g.nudFineScala1.Value = -1500
         g.btnLoadFile.PerformClick()
         Assert.Equal(9, Stato(g))
+        Assert.Equal({2000D, 9000D}, {g.nudInizioScala1.Value, g.nudFineScala1.Value})
         Assert.Equal(2, g.ComboBoxIN3Type.SelectedIndex)
         Assert.Equal(5, g.trbarLivelloFiltro2.Value)
         Assert.Equal(-7D, g.nudInizioScalaIngresso1.Value)

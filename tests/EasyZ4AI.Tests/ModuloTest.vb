@@ -172,7 +172,7 @@ Public Class ModuloTest
     End Sub
 
     <Fact>
-    Public Sub LInvioAPiuModuliDaAlModuloLIndirizzoScelto()
+    Public Sub LInvioAPiuModuliDaAlModuloLIndirizzoSceltoOTornaAlCollegamentoManuale()
         Dim m As Device.Modulo = Modulo(5)
         Dim f As Procedura_guidata = LettaDalModulo(5)
         f.btnSendMultipleStrum.PerformClick()
@@ -183,6 +183,11 @@ Public Class ModuloTest
         Assert.Equal(R.SendOk, Messaggi.Last())
         Assert.Equal(4 * 256 + 9, m.Registers(1))
         Assert.Equal(1, f.cmbMBon.SelectedIndex)
+        f.numModbusAddr.Value = 6
+        f.btn_sendClone.PerformClick()
+        Assert.Equal(R.SendErr, Messaggi.Last())
+        Assert.Equal(11, Stato(f))
+        Assert.True(Mostra(f, f.numModbusAddr))
     End Sub
 
     <Fact>
