@@ -26,7 +26,7 @@ Public Class frmSelezioneLinguaggio
         btnOk.Text = "OK"
         btnOk.DialogResult = Windows.Forms.DialogResult.OK
         btnOk.Location = New Point(92, 94)
-        btnAnnulla.Text = "Cancel"
+        btnAnnulla.Text = My.Resources.Annulla
         btnAnnulla.DialogResult = Windows.Forms.DialogResult.Cancel
         btnAnnulla.Location = New Point(173, 94)
         Me.Controls.AddRange(New Control() {lstLingue, btnOk, btnAnnulla})

@@ -28,7 +28,7 @@ Public Class frmVisualizzaMessaggio
         btnOk.Text = "OK"
         btnOk.DialogResult = Windows.Forms.DialogResult.OK
         btnOk.Location = New Point(252, 164)
-        btnAnnulla.Text = "Cancel"
+        btnAnnulla.Text = My.Resources.Annulla
         btnAnnulla.DialogResult = Windows.Forms.DialogResult.Cancel
         btnAnnulla.Location = New Point(333, 164)
         btnAnnulla.Visible = (tipo = 2)

@@ -81,6 +81,15 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized string.
         '''</summary>
+        Friend ReadOnly Property Annulla() As String
+            Get
+                Return ResourceManager.GetString("Annulla", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
         Friend ReadOnly Property CambioParModbus() As String
             Get
                 Return ResourceManager.GetString("CambioParModbus", resourceCulture)
