@@ -590,10 +590,15 @@ Partial Public Class Procedura_guidata
       cmbModbusCom.Items.AddRange(lstr)
       cmbModbusCom.SelectedIndex = 0
       For sc = 0 To lstr.Length - 1
-        ' Fixed probe settings: 2400 baud, no parity, address 1.
+        ' Fixed probe settings: 2400 baud, no parity, address 1. The module found is selected
+        ' with those settings, which sendModbus reads.
         If checkConnected(lstr(sc), 2400, 0, 1) Then
-          txtStato.Text = My.Resources.StNonConnesso
-          Return False
+          cmbModbusCom.SelectedIndex = sc
+          cmbModbusBaud.SelectedIndex = 0
+          cmbModbusParity.SelectedIndex = 0
+          numModbusAddr.Value = 1
+          txtStato.Text = My.Resources.StConnesso
+          Return True
         End If
       Next
     End If

@@ -37,8 +37,7 @@ Partial Public Class Procedura_guidata
             Dim reply() As Integer = {}
             reply = mRtu.Read_Holding_Registers(&H22, 1) 'fw release 
 
-            ' On any other reply length neither branch runs, so the function returns False and the
-            ' port stays open.
+            ' On any other reply length the port is closed and the function returns False.
             If reply.Length = 1 Then
                 fw = reply(0)
                 ' Releases up to and including 732 are rejected. fw keeps the value read even when
@@ -50,6 +49,8 @@ Partial Public Class Procedura_guidata
                 End If
                 mCom.Serial_Close()
                 check_fw_rel = True
+            Else
+                mCom.Serial_Close()
             End If
 
         Catch ex As Exception
@@ -123,7 +124,7 @@ Partial Public Class Procedura_guidata
             stato = 1
             btnIndietro.Enabled = True
             btnAvanti.Enabled = False
-            ' Leaving the automatic search stops Timer2 so the scan does not run on another tab.
+            ' Leaving the manual connection stops Timer2 so port polling does not run on another tab.
             Timer2.Stop()
         ElseIf stato = 12 Then
             stato = 13
@@ -392,7 +393,8 @@ Partial Public Class Procedura_guidata
                 Dim filename As String = sfd.FileName
 
                 ' Unlike loadCfgDefFromFile, this path does not call ImpostaLimitiInizioFineScala
-                ' before the scale values are set. Ends go before starts, as in loadCfgDefFromFile.
+                ' before the scale values are set; a changed input type sets the limits in its
+                ' SelectedIndexChanged handler. Ends go before starts, as in loadCfgDefFromFile.
                 decodeCmb(cmbMBon, clsINI.INI_LEGGI(filename, sezMain, keyModConfiguration, ""))
                 ' A missing key reads as "", which cannot convert to Decimal and throws. A value
                 ' outside a NumericUpDown's or TrackBar's range also throws.

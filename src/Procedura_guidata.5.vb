@@ -54,10 +54,11 @@ Partial Public Class Procedura_guidata
         Private Sub checkVersione()
             Dim nVersion As Version = Nothing
             Dim url As String = ""
+            Dim rdr As XmlTextReader = Nothing
             Try
                 Dim NomeFile As String = clsINI.INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
                 ' NomeFile may be a local path or a URI; XmlTextReader accepts both.
-                Dim rdr As New XmlTextReader(NomeFile)
+                rdr = New XmlTextReader(NomeFile)
                 ' Ignore skips any DOCTYPE in the update file instead of processing it.
                 rdr.DtdProcessing = DtdProcessing.Ignore
                 rdr.MoveToContent()
@@ -93,6 +94,8 @@ Partial Public Class Procedura_guidata
                     visualizzaMsg(My.Resources.versioneAggiornata)
                 End If
             Catch ex As Exception
+                ' A failure while reading leaves the reader open, so it is closed here.
+                If rdr IsNot Nothing Then rdr.Close()
                 visualizzaMsgErrore(My.Resources.Aggiornamento, ex)
             End Try
         End Sub
