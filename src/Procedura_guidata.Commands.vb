@@ -33,7 +33,7 @@ Partial Public Class Procedura_guidata
         ''' All three timers stop before returning to state 1, so no timer tick changes controls
         ''' behind the start page.
         ''' </summary>
-        Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click 'Torna al comando iniziale
+        Private Sub ButtonHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click 'Torna al comando iniziale
             Timer4.Stop() 'stop della variabile di aggiornamento dell'orario
             Timer3.Stop() 'stop della variabile di attivazione della ricerca delle periferiche collegate in modo seriale
             Timer2.Stop() 'stop della variabile di attivazione della ricerca delle seriali disponibili nel sistema
@@ -120,9 +120,7 @@ Partial Public Class Procedura_guidata
 
                 ' The saved index is a position, not a port name, so after the list is rebuilt it
                 ' may point to a different port.
-                Dim serleSelIndex As Integer
-
-                serleSelIndex = cmbModbusCom.SelectedIndex
+                Dim serialeSelIndex As Integer = cmbModbusCom.SelectedIndex
 
                 'elenco delle seriali disponibili
                 Dim seriali() As String = mCom.Get_Serial()
@@ -138,7 +136,7 @@ Partial Public Class Procedura_guidata
                 If seriali.Length > 0 Then
                     ' If the list shrank below the saved index, this throws, and the empty Catch
                     ' leaves the combo without a selection.
-                    cmbModbusCom.SelectedIndex = serleSelIndex
+                    cmbModbusCom.SelectedIndex = serialeSelIndex
                 End If
             Catch ex As Exception
             End Try
@@ -235,7 +233,7 @@ Partial Public Class Procedura_guidata
 
         Private Sub btnSendMultipleStrum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendMultipleStrum.Click
             stato = 17
-            Stato17()
+            stato17()
             nuovaTab()
             btnIndietro.Enabled = True
             btnAvanti.Enabled = False

@@ -10,7 +10,7 @@ Partial Class Procedura_guidata
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Procedura_guidata))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Dim ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Dim CartellaLavoroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LinguaToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.InformazioniToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -246,15 +246,15 @@ Partial Class Procedura_guidata
         '
         'FileToolStripMenuItem1
         '
-        Me.FileToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {CartellaLavoroToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem1.Name = "FileToolStripMenuItem1"
         resources.ApplyResources(Me.FileToolStripMenuItem1, "FileToolStripMenuItem1")
         '
-        'ToolStripMenuItem1
+        'CartellaLavoroToolStripMenuItem
         '
-        ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        resources.ApplyResources(ToolStripMenuItem1, "ToolStripMenuItem1")
-        AddHandler ToolStripMenuItem1.Click, AddressOf Me.ToolStripMenuItem1_Click
+        CartellaLavoroToolStripMenuItem.Name = "CartellaLavoroToolStripMenuItem"
+        resources.ApplyResources(CartellaLavoroToolStripMenuItem, "CartellaLavoroToolStripMenuItem")
+        AddHandler CartellaLavoroToolStripMenuItem.Click, AddressOf Me.CartellaLavoroToolStripMenuItem_Click
         '
         'ExitToolStripMenuItem
         '

@@ -817,7 +817,7 @@ Partial Public Class Procedura_guidata
 #End Region
 
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CartellaLavoroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         wkdir = clsINI.INI_LEGGI(inifile, sezGenerale, keyWkDir, "")
         Dim frmBrowse As New FolderBrowserDialog
         frmBrowse.Description = My.Resources.WorkDir

@@ -383,14 +383,14 @@ Partial Public Class Procedura_guidata
         ' Any failure stops the load at that key. Values already set stay applied, and the state
         ' does not change to 9.
         Try
-            Dim sfd As New OpenFileDialog
-            sfd.CheckFileExists = True
-            sfd.Multiselect = False
-            sfd.Title = My.Resources.SelLoadFile
-            sfd.InitialDirectory = wkdir
-            sfd.Filter = "(*.z4ai) | *.z4ai"
-            If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim filename As String = sfd.FileName
+            Dim ofd As New OpenFileDialog
+            ofd.CheckFileExists = True
+            ofd.Multiselect = False
+            ofd.Title = My.Resources.SelLoadFile
+            ofd.InitialDirectory = wkdir
+            ofd.Filter = "(*.z4ai) | *.z4ai"
+            If ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Dim filename As String = ofd.FileName
 
                 ' Unlike loadCfgDefFromFile, this path does not call ImpostaLimitiInizioFineScala
                 ' before the scale values are set; a changed input type sets the limits in its

@@ -421,7 +421,7 @@ Partial Public Class Procedura_guidata
     End If
   End Sub
 
-  Private Sub Stato17()
+  Private Sub stato17()
 
     ' Here type index 0 (mV) shows the switch as on.
     If ComboBoxIN1Type.SelectedIndex = 0 Then
