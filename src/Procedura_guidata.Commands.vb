@@ -188,8 +188,8 @@ Partial Public Class Procedura_guidata
             btnIndietro.Enabled = True
             btnAvanti.Enabled = True
             cmbModbusParity.SelectedIndex = 0
-            ' IIf returns Object, hence the CInt. Both branches yield lastBaudRateIndex.
-            cmbModbusBaud.SelectedIndex = CInt(IIf(defaultBaudRateIndex = lastBaudRateIndex, defaultBaudRateIndex, lastBaudRateIndex))
+            ' Both branches yield lastBaudRateIndex.
+            cmbModbusBaud.SelectedIndex = IIf(defaultBaudRateIndex = lastBaudRateIndex, defaultBaudRateIndex, lastBaudRateIndex)
             Timer2_action()
             Timer2.Start()
             setOffline(False)

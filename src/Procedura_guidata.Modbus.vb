@@ -41,16 +41,14 @@ Partial Public Class Procedura_guidata
             Else
                 nParity = IO.Ports.Parity.Odd
             End If
-            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), tmp, nParity, 8, 1, 300, IO.Ports.Handshake.None)
+            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), tmp, nParity, 8, StopBits.One, 300, IO.Ports.Handshake.None)
             mRtu.Modbus_setSerial(mCom)
             mRtu.nRetry = 3
             mRtu.Address = numModbusAddr.Value
 
             mRtu.Timeout = 1000
 
-            Dim q() As Integer = {}
-            Dim b() As Byte = {}
-            ReDim q(0)
+            Dim q(0) As Integer
             q(0) = NumericUpDownModbusNewAddr.Value
             ' Address goes in the low byte and the baud-rate list index in the high byte; address
             ' 5 with baud index 4 gives 4*256+5 = 1029. receiveModbus splits register 1 the same
@@ -278,13 +276,9 @@ Partial Public Class Procedura_guidata
     End Sub
 
     Private Function getUnsignedLong(ByRef reply() As Integer, ByVal ind As Integer) As ULong
-        Dim s As ULong
-
         ' The 65536L literal makes the product a Long, so a high word of 32768 or more cannot
         ' overflow Integer. {1, 2} gives 65538.
-        s = reply(ind) * 65536L + reply(ind + 1)
-
-        Return s
+        Return reply(ind) * 65536L + reply(ind + 1)
     End Function
 
     ''' <summary>
@@ -306,7 +300,7 @@ Partial Public Class Procedura_guidata
             Else
                 nParity = IO.Ports.Parity.Even
             End If
-            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), tmp, nParity, 8, 1, 300, IO.Ports.Handshake.None)
+            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), tmp, nParity, 8, StopBits.One, 300, IO.Ports.Handshake.None)
             mRtu.Modbus_setSerial(mCom)
             mRtu.nRetry = 3
             mRtu.Address = numModbusAddr.Value
@@ -315,7 +309,6 @@ Partial Public Class Procedura_guidata
             Dim q() As Integer = {}
             pBar2.Value = 10
             mRtu.Timeout = 600
-            ReDim q(2)
             q = mRtu.Read_Holding_Registers(1, 2)
             If q.Length = 0 Then
                 rcvModbusError(Nothing)
@@ -353,7 +346,6 @@ Partial Public Class Procedura_guidata
             End If
 
             pBar2.Value = 30
-            ReDim q(1)
             q = mRtu.Read_Holding_Registers(24, 1)
             If q.Length = 0 Then
                 rcvModbusError(Nothing)
@@ -389,7 +381,6 @@ Partial Public Class Procedura_guidata
             ' already be in place for the assignments below.
             ImpostaLimitiInizioFineScala()
 
-            ReDim q(4)
             pBar2.Value = 40
             q = mRtu.Read_Holding_Registers(3, 4)
             If q.Length = 0 Then
@@ -404,7 +395,6 @@ Partial Public Class Procedura_guidata
             trbarLivelloFiltro3.Value = q(2)
             trbarLivelloFiltro4.Value = q(3)
 
-            ReDim q(4)
             pBar2.Value = 50
             q = mRtu.Read_Holding_Registers(7, 4)
             If q.Length = 0 Then
@@ -417,7 +407,6 @@ Partial Public Class Procedura_guidata
             nudFineScala3.Value = getint(q(2))
             nudFineScala4.Value = getint(q(3))
 
-            ReDim q(4)
             pBar2.Value = 60
             q = mRtu.Read_Holding_Registers(11, 4)
             If q.Length = 0 Then
@@ -430,7 +419,6 @@ Partial Public Class Procedura_guidata
             nudInizioScala3.Value = getint(q(2))
             nudInizioScala4.Value = getint(q(3))
 
-            ReDim q(4)
             pBar2.Value = 70
             q = mRtu.Read_Holding_Registers(25, 4)
             If q.Length = 0 Then
@@ -444,7 +432,6 @@ Partial Public Class Procedura_guidata
             nudFineScalaIngresso4.Value = getint(q(3))
 
 
-            ReDim q(4)
             pBar2.Value = 80
             q = mRtu.Read_Holding_Registers(29, 4)
             If q.Length = 0 Then
@@ -562,7 +549,7 @@ Partial Public Class Procedura_guidata
             Else
                 nParity = IO.Ports.Parity.Odd
             End If
-            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), tmp, nParity, 8, 1, 300, IO.Ports.Handshake.None)
+            mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), tmp, nParity, 8, StopBits.One, 300, IO.Ports.Handshake.None)
             mRtu.Modbus_setSerial(mCom)
             mRtu.nRetry = 3
             mRtu.Address = numModbusAddr.Value
@@ -583,7 +570,6 @@ Partial Public Class Procedura_guidata
 
             Dim q() As Integer = {}
             pBarReading.Value = 0
-            ReDim q(0)
             q = mRtu.Read_Holding_Registers(24, 1)
 
             ' Register 24 holds one bit per input, bit n-1 for input n. A set bit shows Corrente
@@ -612,7 +598,6 @@ Partial Public Class Procedura_guidata
                 tbTipoIng4.Text = My.Resources.Tensione
             End If
 
-            ReDim q(4)
             q = mRtu.Read_Holding_Registers(16, 4)
             tbMisuraScalata1.Text = getint(q(0))
             tbMisuraScalata2.Text = getint(q(1))
@@ -620,7 +605,6 @@ Partial Public Class Procedura_guidata
             tbMisuraScalata4.Text = getint(q(3))
             pBarReading.Value = 20
 
-            ReDim q(4)
             q = mRtu.Read_Holding_Registers(20, 4)
             tbMisuraADC1.Text = getint(q(0))
             tbMisuraADC2.Text = getint(q(1))
@@ -628,7 +612,6 @@ Partial Public Class Procedura_guidata
             tbMisuraADC4.Text = getint(q(3))
             pBarReading.Value = 40
 
-            ReDim q(0)
             q = mRtu.Read_Holding_Registers(15, 1)
 
             ' Register 15 holds an overflow/underflow pair per channel. Channel n uses bit
@@ -689,7 +672,6 @@ Partial Public Class Procedura_guidata
             End If
             pBarReading.Value = 80
 
-            ReDim q(0)
             q = mRtu.Read_Holding_Registers(35, 1)
 
             ' In register 35 only bit 8 is shown here.

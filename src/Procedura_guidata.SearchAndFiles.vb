@@ -10,7 +10,6 @@ Partial Public Class Procedura_guidata
     Private Function check_fw_rel(ByVal com As String, ByVal baud As Integer, ByVal p As Integer, ByVal addr As Integer) As Boolean
         ' The result starts as False, so a reply that is not exactly one register returns False
         ' without assigning it.
-        Dim ritorno As Boolean
         Dim pp As Parity
 
         Try
@@ -34,8 +33,7 @@ Partial Public Class Procedura_guidata
             mRtu.Address = addr
 
 
-            Dim reply() As Integer = {}
-            reply = mRtu.Read_Holding_Registers(&H22, 1) 'fw release 
+            Dim reply() As Integer = mRtu.Read_Holding_Registers(&H22, 1) 'fw release 
 
             ' On any other reply length the port is closed and the function returns False.
             If reply.Length = 1 Then
@@ -198,7 +196,7 @@ Partial Public Class Procedura_guidata
         s = s.Substring(s.IndexOf(",") + 1)
 
         'preleva baud 
-        bi = cmbModbusBaud.Items(Integer.Parse(bi))
+        bi = cmbModbusBaud.Items(bii)
         ' Keeps the baud text before the first space, so every cmbModbusBaud item must contain a
         ' space after the number.
         bi = bi.Substring(0, bi.IndexOf(" "))

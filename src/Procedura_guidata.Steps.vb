@@ -28,13 +28,7 @@ Partial Public Class Procedura_guidata
     ''' </summary>
     Public Function visualizzaConfermaMsg(ByVal s As String) As Boolean
     Dim frm As New EasyZ4AI.frmVisualizzaMessaggio(2, s, Me.Location, Me.Size)
-    Dim a As Boolean = False
-    If (frm.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-      a = True
-    Else
-      a = False
-    End If
-    Return a
+    Return frm.ShowDialog() = Windows.Forms.DialogResult.OK
   End Function
 
   Sub visualizzaMsg(ByVal s As String)
@@ -171,9 +165,9 @@ Partial Public Class Procedura_guidata
         ' Keeps the text before the first space of the baud item, for example "9600 baud" gives
         ' "9600". An item with no space throws here and ends in the catch below.
         b = b.Substring(0, b.IndexOf(" "))
-        If checkConnected(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), b, cmbModbusParity.SelectedIndex, Convert.ToInt32(numModbusAddr.Value)) Then
+        If checkConnected(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), b, cmbModbusParity.SelectedIndex, numModbusAddr.Value) Then
           ' The firmware check runs only after the module has answered the identity probe.
-          If check_fw_rel(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), b, cmbModbusParity.SelectedIndex, Convert.ToInt32(numModbusAddr.Value)) Then
+          If check_fw_rel(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), b, cmbModbusParity.SelectedIndex, numModbusAddr.Value) Then
             Timer2.Stop()
             stato = 7
             btnAvanti.Enabled = False
@@ -579,8 +573,7 @@ Partial Public Class Procedura_guidata
   End Sub
 
   Private Function ricercaOffline() As Boolean
-    Dim lstr(-1) As String
-    lstr = mCom.Get_Serial()
+    Dim lstr() As String = mCom.Get_Serial()
     ' Sorting and then reversing puts names in descending order. For example, COM1, COM3, COM10
     ' becomes COM3, COM10, COM1.
     Array.Sort(lstr)
@@ -682,8 +675,7 @@ Partial Public Class Procedura_guidata
       mRtu.nRetry = 1
       mRtu.Timeout = 300
       mRtu.Address = addr
-      Dim dati(-1) As Integer
-      dati = mRtu.Read_Holding_Registers(0, 1)
+      Dim dati() As Integer = mRtu.Read_Holding_Registers(0, 1)
       If (dati.Length = 1) Then
         ' "/" divides as floating point and CInt rounds, so any reply from 1665 to 1919 passes.
         ' For example, 1792 gives 7.0, while 1920 gives 7.5, which rounds to 8.
