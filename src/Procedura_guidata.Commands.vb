@@ -7,10 +7,6 @@ Imports Controlli
 Partial Public Class Procedura_guidata
     Inherits System.Windows.Forms.Form
 
-#Region "campi"
-
-#End Region
-
 #Region "gestione comandi comuni"
         ''' <summary>
         ''' Stops the automatic device search and returns to state 1 with both navigation buttons

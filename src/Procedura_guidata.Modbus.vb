@@ -464,17 +464,6 @@ Partial Public Class Procedura_guidata
 
 #End Region
 
-#Region "Funzioni per il menu del file"
-
-#End Region
-
-#Region "Funzioni per le richieste in offline"
-
-#End Region
-
-#Region "Funzioni per il refresh delle letture"
-#End Region
-
 #Region "Utilità varie"
 
     Private Sub btnSendStrum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendStrum.Click
@@ -529,10 +518,6 @@ Partial Public Class Procedura_guidata
         End If
         Return r
     End Function
-
-#End Region
-
-#Region "Timer3 Letture valori istantanei"
 
 #End Region
 
